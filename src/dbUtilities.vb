@@ -1,0 +1,51 @@
+Imports System.Data.SqlClient
+Imports System.IO
+
+''' <summary>
+''' The forms' shared access to the database: every statement runs on a new connection made from
+''' My.Settings.SQL_CONNECTION_STRINGS, and errors reach the caller.
+''' </summary>
+Public Module dbUtilities
+    Public sqlSTR As String
+    ''' <summary>The rows of the last ExecuteSQLQuery; a fresh table each call.</summary>
+    Public sqlDT As New DataTable
+
+    Public ReadOnly Property CnString As String
+        Get
+            Return My.Settings.SQL_CONNECTION_STRINGS
+        End Get
+    End Property
+
+    Private Function FillTable(ByVal sql As String) As DataTable
+        Dim table As New DataTable
+        Using con As New SqlConnection(CnString)
+            Using adapter As New SqlDataAdapter(sql, con)
+                adapter.Fill(table)
+            End Using
+        End Using
+        Return table
+    End Function
+
+    Public Sub ExecuteSQLQuery(ByVal sql As String)
+        sqlDT = FillTable(sql)
+    End Sub
+
+    Public Sub FillDataGrid(ByVal sql As String, ByVal grid As DataGridView)
+        grid.DataSource = FillTable(sql)
+    End Sub
+
+    Public Sub FillDataComboBobox11(ByVal sql As String, ByVal valueMember As String, ByVal displayMember As String, ByVal combo As ComboBox)
+        combo.DataSource = FillTable(sql)
+        combo.ValueMember = valueMember
+        combo.DisplayMember = displayMember
+    End Sub
+
+    ''' <summary>Doubles single quotes, so that text stays inside a quoted SQL literal.</summary>
+    Public Function str_repl(ByVal s As String) As String
+        Return s.Replace("'", "''")
+    End Function
+
+    Public Function ReadFile(ByVal filePath As String) As Byte()
+        Return File.ReadAllBytes(filePath)
+    End Function
+End Module
