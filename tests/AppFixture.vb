@@ -21,7 +21,7 @@ Public Module UI
                 AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
                 host = New Control()
                 host.CreateControl()
-                Dim answerer As New Timer With {.Interval = 50}
+                Dim answerer As New System.Windows.Forms.Timer With {.Interval = 50}
                 AddHandler answerer.Tick, AddressOf AnswerPrompt
                 answerer.Start()
                 ready.Set()
