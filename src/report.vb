@@ -61,6 +61,8 @@ Public Class report
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
+        ' The preview leaves its own print controller on the document; printing needs the standard one.
+        PrintDocument1.PrintController = New StandardPrintController()
         PrintDocument1.Print()
     End Sub
 End Class

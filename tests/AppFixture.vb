@@ -86,6 +86,27 @@ Public Module UI
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ''' <summary>A user's click on a grid cell: its row becomes the focused row, and a button cell raises ButtonClick.</summary>
+    Public Sub ClickCell(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal row As Integer, ByVal fieldName As String)
+        Dim grid = view.GridControl.Controls.OfType(Of DataGridView)().First()
+        Dim column = grid.Columns.Cast(Of DataGridViewColumn)().First(Function(c) CType(c.Tag, DevExpress.XtraGrid.Columns.GridColumn).FieldName = fieldName)
+        view.FocusedRowHandle = row
+        GetType(DataGridView).GetMethod("OnCellContentClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(column.Index, row)})
+    End Sub
+
+    ''' <summary>A user's choice in a grid cell's combo editor: one of its items is picked, other text is typed.</summary>
+    Public Sub PickValue(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal row As Integer, ByVal fieldName As String, ByVal value As String)
+        view.FocusedRowHandle = row
+        view.FocusedColumn = view.Columns(fieldName)
+        view.ShowEditor()
+        If view.ActiveEditor.Items.Contains(value) Then view.ActiveEditor.SelectedItem = value Else view.ActiveEditor.Text = value
+    End Sub
+
+    ''' <summary>The message of the newest alert window that is open, or Nothing.</summary>
+    Public Function LastAlert() As String
+        Return Run(Function() Application.OpenForms.OfType(Of LPO_system.frmAlert)().Select(Function(f) f.lblMsg.Text).LastOrDefault())
+    End Function
+
     ''' <summary>Waits, letting the UI thread work, until the condition holds or the time is up.</summary>
     Public Function WaitFor(ByVal condition As Func(Of Boolean), Optional ByVal seconds As Integer = 10) As Boolean
         Dim until = Date.Now.AddSeconds(seconds)
@@ -118,7 +139,7 @@ Public Module UI
         Errors.Clear()
         If server IsNot Nothing Then server.Stop()
         Dim dbFile = Path.Combine(Path.GetTempPath(), "lpo-test-" & Guid.NewGuid().ToString("N") & ".db")
-        server = New SqlServer.TdsServer(0, dbFile, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "Database", "LPOsystem.sql"))
+        server = New SqlServer.TdsServer(0, dbFile, Path.Combine(Path.GetDirectoryName(GetType(UI).Assembly.Location), "Database", "LPOsystem.sql"))
         server.Start()
         With LPO_system.My.MySettings.Default
             .SQL_CONNECTION_STRINGS = "Data Source=127.0.0.1," & server.Port & ";Initial Catalog=LPOsystem;User ID=sa;Password=test;Encrypt=False"

@@ -46,7 +46,7 @@ Namespace My
         
         <Global.System.Configuration.UserScopedSettingAttribute(),  _
          Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
-         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+         Global.System.Configuration.DefaultSettingValueAttribute("Data Source=127.0.0.1,1433;Initial Catalog=LPOsystem;User ID=sa;Password=lpo;Encrypt=False")>  _
         Public Property SQL_CONNECTION_STRINGS() As String
             Get
                 Return CType(Me("SQL_CONNECTION_STRINGS"),String)

@@ -336,7 +336,7 @@ Namespace DevExpress.XtraGrid.Views.Grid
             AddHandler grid.CellContentClick, AddressOf CellContentClick
             AddHandler grid.CurrentCellChanged, AddressOf CurrentCellChanged
             AddHandler grid.DataBindingComplete, AddressOf DataBindingComplete
-            AddHandler grid.Scroll, Sub(s, e) HideEditor()
+            AddHandler grid.Scroll, Sub(s, e) If _editor IsNot Nothing Then _editor.Bounds = grid.GetCellDisplayRectangle(ColumnIndex(_editColumn), _editRow, False)
         End Sub
 
         ''' <summary>Fills the unbound picture columns (byte() fields, e.g. a logo), empty where the bytes are no picture.</summary>
