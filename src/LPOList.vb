@@ -12,7 +12,7 @@ Public Class LPOList
 
     Private Sub InvoiceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Panel1.Hide()
-
+        Timer1.Start()
         Guna2Button3.Hide()
 
         loaddata()
