@@ -97,7 +97,7 @@ Public Class LPOList
             bytFile = sqlCm.ExecuteScalar
             sFile = Application.StartupPath & "\" & sFileName
             If Not bytFile Is Nothing Then
-                Using oFS = New System.IO.FileStream(sFileName, System.IO.FileMode.OpenOrCreate, System.IO.FileAccess.Write)
+                Using oFS = New System.IO.FileStream(sFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
                     oFS.Write(bytFile, 0, bytFile.Length)
                     oFS.Flush()
                     oFS.Close()

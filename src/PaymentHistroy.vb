@@ -55,7 +55,7 @@ Alias "ShellExecuteA" (ByVal hWnd As Integer,
             Dim sLocalName As String = Path.GetFileName(sFileName)
             Dim sFullPath As String = System.Windows.Forms.Application.StartupPath & "\" & sLocalName
             If MyData IsNot Nothing Then
-                Using fs As New FileStream(sLocalName, FileMode.OpenOrCreate, FileAccess.Write)
+                Using fs As New FileStream(sLocalName, FileMode.Create, FileAccess.Write)
                     fs.Write(MyData, 0, MyData.Length)
                     fs.Flush()
                     fs.Close()

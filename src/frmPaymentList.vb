@@ -49,7 +49,7 @@ Public Class frmPaymentList
             oReader = New SqlCommand(sSQL, sCon).ExecuteScalar
             Dim sPath As String = Application.StartupPath & "\" & sFileName
             If Not oReader Is Nothing Then
-                Using fs As FileStream = New FileStream(sFileName, FileMode.OpenOrCreate, FileAccess.Write)
+                Using fs As FileStream = New FileStream(sFileName, FileMode.Create, FileAccess.Write)
                     fs.Write(oReader, 0, oReader.Length)
                     fs.Flush()
                     fs.Close()

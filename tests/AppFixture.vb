@@ -64,7 +64,7 @@ Public Module UI
         Prompts.Add(dialog.Text & ": " & PromptText(dialog))
         Dim press = reply
         If reply.StartsWith("=") Then
-            Dim box = AllControls(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox)
+            Dim box = AllControls(dialog).First(Function(c) TypeOf c Is TextBox OrElse TypeOf c Is ComboBox AndAlso CType(c, ComboBox).DropDownStyle <> ComboBoxStyle.DropDownList)
             box.Text = reply.Substring(1)
             press = If(AllControls(dialog).OfType(Of Button)().Any(Function(b) Plain(b.Text) = "Open"), "Open", "OK")
         End If
