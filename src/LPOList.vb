@@ -67,6 +67,7 @@ Public Class LPOList
             Alert("System Error Auto Refresh Failed", frmAlert.alertTypeEnum.Error)
 
             Guna2Button3.Visible = True
+            Panel1.Show()
         End Try
     End Sub
 
