@@ -86,6 +86,14 @@ Public Module UI
         Return parent.Controls.Cast(Of Control)().SelectMany(Function(c) {c}.Concat(AllControls(c)))
     End Function
 
+    ''' <summary>Opens a form of company 1 through the main window's bar item, with the company set as ChooseCompany sets it.</summary>
+    Public Sub OpenFromMainWindow(ByVal item As Func(Of LPO_system.frmMDIParent, DevExpress.XtraBars.BarButtonItem))
+        Dim main = LPO_system.My.MyProject.Forms.frmMDIParent
+        main.companyid.Text = "1"
+        main.Show()
+        item(main).PerformClick()
+    End Sub
+
     ''' <summary>A user's click on a grid cell: its row becomes the focused row, and a button cell raises ButtonClick.</summary>
     Public Sub ClickCell(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView, ByVal row As Integer, ByVal fieldName As String)
         Dim grid = view.GridControl.Controls.OfType(Of DataGridView)().First()

@@ -8,9 +8,8 @@ Public Class DashboardTests
         Db.Exec("INSERT INTO PaymentStore (LPOPFX, Paymentamount) VALUES ('A-1', 10), ('A-1', 20), ('A-3', 30), ('B-1', 40)")
         Dim seen = UI.Run(Function()
                               Dim f = LPO_system.My.MyProject.Forms
-                              f.frmMDIParent.companyid.Text = "1"
+                              UI.OpenFromMainWindow(Function(m) m.btnDashboard)
                               Dim d = f.Dashboared
-                              d.Show()
                               Dim r As New List(Of Object) From {String.Join(" ", {d.TotalLPOButton, d.Approvedlpobutton, d.PendingLPO, d.Completedlpo, d.DeclinedLPO}.Select(Function(b) b.Text))}
                               Dim g = d.GridView1
                               r.Add(String.Join("|", Enumerable.Range(0, g.RowCount).Select(Function(i) String.Join(" ", {"CompanyName", "LPOPFX", "VendorName", "Paymentamount"}.Select(Function(c) g.GetRowCellValue(i, c)))).OrderBy(Function(x) x)))

@@ -9,9 +9,7 @@ Public Class LPOFormsTests
         Db.Exec("INSERT INTO PaymentStore (LPOPFX, Paymentpercentage, Paymentamount, Paymentdisciption, PaymentStatus) VALUES ('A-1', 40, 400, 'Advance', 'Approved'), ('A-1', 60, 600, 'Balance', 'Pending'), ('B-1', 100, 50, 'Full', 'Pending')")
         Db.Exec("INSERT INTO FileStore (LPOPFX, FileName, FileType, ImageData) VALUES ('A-1', 'lpo-t2.pdf', '.pdf', @p0), ('A-1', 'lpo-t2.pdf', '.pdf', @p1), ('B-1', 'b.pdf', '.pdf', @p1)", New Byte() {1, 2, 3, 4, 5, 6}, New Byte() {9, 9})
         Return UI.Run(Function()
-                          App.Forms.frmMDIParent.companyid.Text = "1"
-                          App.Forms.frmMDIParent.Show()
-                          App.Forms.frmMDIParent.btnLPOList.PerformClick()
+                          UI.OpenFromMainWindow(Function(m) m.btnLPOList)
                           Return App.Forms.LPOList
                       End Function)
     End Function

@@ -13,9 +13,7 @@ Public Class LPOListTests
     Private Function Open(ByVal role As String) As LPOList
         Return UI.Run(Function()
                           Settings.Default.LOGGED_USER_TYPE = role
-                          App.Forms.frmMDIParent.companyid.Text = "1"
-                          App.Forms.frmMDIParent.Show()
-                          App.Forms.frmMDIParent.btnLPOList.PerformClick()
+                          UI.OpenFromMainWindow(Function(m) m.btnLPOList)
                           Return App.Forms.LPOList
                       End Function)
     End Function

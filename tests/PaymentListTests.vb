@@ -9,13 +9,6 @@ Public Class PaymentListTests
         Db.Exec("INSERT INTO PaymentStore (LPOPFX, Paymentpercentage, Paymentamount, PaymentStatus) VALUES ('A-1', 10, NULL, 'Pending'), ('A-2', 25, 123, 'Approved'), ('A-2', 50, NULL, 'Pending'), ('B-1', 40, NULL, 'Approved')")
     End Sub
 
-    ''' <summary>Opens a list of company 1 through the main window's bar item, as after ChooseCompany.</summary>
-    Public Shared Sub Open(ByVal item As Func(Of LPO_system.frmMDIParent, DevExpress.XtraBars.BarButtonItem))
-        Forms.frmMDIParent.companyid.Text = "1"
-        Forms.frmMDIParent.Show()
-        item(Forms.frmMDIParent).PerformClick()
-    End Sub
-
     Public Shared Function Ids(ByVal view As DevExpress.XtraGrid.Views.Grid.GridView) As String
         Return String.Join(",", Enumerable.Range(0, view.RowCount).Select(Function(i) view.GetRowCellValue(i, "FileId").ToString()).OrderBy(Function(s) s))
     End Function
@@ -33,7 +26,7 @@ Public Class PaymentListTests
         UI.Reset()
         Seed()
         Dim shown = UI.Run(Function()
-                               Open(Function(m) m.btnPaymentList)
+                               UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                Dim v = Forms.frmPaymentList.GridView1
                                Return Ids(v) & ";" & String.Join(",", {1, 2, 3}.Select(Function(id) v.GetRowCellValue(RowOf(v, id), "Paymentamount").ToString()))
                            End Function)
@@ -41,7 +34,7 @@ Public Class PaymentListTests
         LPO_system.My.MySettings.Default.LOGGED_USER_TYPE = "Finance"
         Dim finance = UI.Run(Function()
                                  Forms.frmPaymentList.Close()
-                                 Open(Function(m) m.btnPaymentList)
+                                 UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                  Return Ids(Forms.frmPaymentList.GridView1)
                              End Function)
         Assert.Equal("2", finance)
@@ -51,7 +44,7 @@ Public Class PaymentListTests
     Public Sub StatusChangeFollowsTheLpo()
         UI.Reset()
         Seed()
-        UI.Run(Sub() Open(Function(m) m.btnPaymentList))
+        UI.Run(Sub() UI.OpenFromMainWindow(Function(m) m.btnPaymentList))
         Dim pick = Sub(id As Integer, status As String) UI.Run(Sub()
                                                                    Dim v = Forms.frmPaymentList.GridView1
                                                                    UI.PickValue(v, RowOf(v, id), "PaymentStatus", status)
@@ -87,7 +80,7 @@ Public Class PaymentListTests
         File.WriteAllBytes(written, New Byte(99) {}) ' an earlier, longer copy of the same name
         Try
             UI.Run(Sub()
-                       Open(Function(m) m.btnPaymentList)
+                       UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                        Dim v = Forms.frmPaymentList.GridView1
                        UI.ClickCell(v, RowOf(v, 2), "Attachment")
                    End Sub)
@@ -110,7 +103,7 @@ Public Class PaymentListTests
         File.WriteAllBytes(pdf, data)
         UI.Answer("Yes", "=" & pdf)
         UI.Run(Sub()
-                   Open(Function(m) m.btnPaymentList)
+                   UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                        Dim v = Forms.frmPaymentList.GridView1
                    UI.ClickCell(v, RowOf(v, 3), "Upload")
                End Sub)
@@ -127,7 +120,7 @@ Public Class PaymentListTests
         UI.Reset()
         Seed()
         Dim states = UI.Run(Function()
-                                Open(Function(m) m.btnPaymentList)
+                                UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                 Dim f = Forms.frmPaymentList
                                 Dim s = Function() $"{f.Timer1.Enabled} {f.Guna2Button3.Visible} {f.Panel1.Visible}"
                                 Dim before = s()
@@ -149,7 +142,7 @@ Public Class PaymentListTests
         File.WriteAllBytes(written, New Byte(99) {})
         Try
             Dim shown = UI.Run(Function()
-                                   Open(Function(m) m.btnPaymentHistory)
+                                   UI.OpenFromMainWindow(Function(m) m.btnPaymentHistory)
                                    Dim v = Forms.PaymentHistroy.GridView1
                                    UI.ClickCell(v, RowOf(v, 3), "Attachment")
                                    Return Ids(v)

@@ -3,7 +3,7 @@ Imports LPO_system.My.MyProject
 Public Class PaymentTermsTests
     ''' <summary>Opens frmPaymentteams from frmPaymentList's Edit column on the row of the payment.</summary>
     Private Shared Function OpenTerms(ByVal fileId As Integer) As LPO_system.frmPaymentteams
-        PaymentListTests.Open(Function(m) m.btnPaymentList)
+        UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
         Dim v = Forms.frmPaymentList.GridView1
         UI.ClickCell(v, PaymentListTests.RowOf(v, fileId), "Edit")
         Return Forms.frmPaymentteams
@@ -36,7 +36,7 @@ Public Class PaymentTermsTests
                                 f.txtdescription.Text = "Advance"
                                 f.btnSave.PerformClick()
                                 Forms.frmPaymentList.Close()
-                                PaymentListTests.Open(Function(m) m.btnPaymentList)
+                                UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                 Dim v = Forms.frmPaymentList.GridView1
                                 Return f.GridView1.RowCount & ";" & v.GetRowCellValue(PaymentListTests.RowOf(v, 5), "Paymentamount")
                             End Function)
