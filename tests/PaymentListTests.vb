@@ -104,7 +104,7 @@ Public Class PaymentListTests
         UI.Answer("Yes", "=" & pdf)
         UI.Run(Sub()
                    UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
-                       Dim v = Forms.frmPaymentList.GridView1
+                   Dim v = Forms.frmPaymentList.GridView1
                    UI.ClickCell(v, RowOf(v, 3), "Upload")
                End Sub)
         File.Delete(pdf)
@@ -119,17 +119,21 @@ Public Class PaymentListTests
     Public Sub GridClickPausesAutoRefresh()
         UI.Reset()
         Seed()
+        Dim pauseAndResume = Function(t As Timer, button As Button, panel As Control, grid As Control)
+                                 Dim s = Function() $"{t.Enabled} {button.Visible} {panel.Visible}"
+                                 Dim before = s()
+                                 GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(grid, {EventArgs.Empty})
+                                 Dim paused = s()
+                                 button.PerformClick()
+                                 Return String.Join("/", before, paused, s())
+                             End Function
         Dim states = UI.Run(Function()
                                 UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
-                                Dim f = Forms.frmPaymentList
-                                Dim s = Function() $"{f.Timer1.Enabled} {f.Guna2Button3.Visible} {f.Panel1.Visible}"
-                                Dim before = s()
-                                GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.GridControl1, {EventArgs.Empty})
-                                Dim paused = s()
-                                f.Guna2Button3.PerformClick()
-                                Return {before, paused, s()}
+                                UI.OpenFromMainWindow(Function(m) m.btnPaymentHistory)
+                                Dim l = Forms.frmPaymentList, h = Forms.PaymentHistroy
+                                Return {pauseAndResume(l.Timer1, l.Guna2Button3, l.Panel1, l.GridControl1), pauseAndResume(h.Timer1, h.Guna2Button3, h.Panel1, h.GridControl1)}
                             End Function)
-        Assert.Equal({"True False False", "False True True", "True False False"}, states)
+        Assert.Equal({"True False False/False True True/True False False", "True False False/False True True/True False False"}, states)
     End Sub
 
     <Fact>
