@@ -69,13 +69,9 @@ Namespace DevExpress.XtraBars
 
         Public Property BarName As String
 
-        Public Sub AddItem(item As BarItem)
-            Strip.Items.Add(item.Button)
-        End Sub
-
         Public Sub AddItems(items As BarItem())
             For Each item In items
-                AddItem(item)
+                Strip.Items.Add(item.Button)
             Next
         End Sub
     End Class

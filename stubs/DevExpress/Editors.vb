@@ -130,15 +130,6 @@ Namespace DevExpress.XtraEditors
             End Set
         End Property
 
-        Public Property DateTime As Date
-            Get
-                Return Value
-            End Get
-            Set(v As Date)
-                EditValue = v
-            End Set
-        End Property
-
         Protected Overrides Sub OnValueChanged(e As EventArgs)
             SetEmpty(False)
             MyBase.OnValueChanged(e)
@@ -255,11 +246,6 @@ Namespace DevExpress.XtraEditors.Controls
         Protected Overrides Sub InsertItem(index As Integer, item As Object)
             MyBase.InsertItem(index, item)
             Owner?.Items.Insert(index, item)
-        End Sub
-
-        Protected Overrides Sub ClearItems()
-            MyBase.ClearItems()
-            Owner?.Items.Clear()
         End Sub
     End Class
 
