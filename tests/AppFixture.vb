@@ -16,21 +16,31 @@ Public Module UI
 
     Private Sub StartThread()
         Dim ready As New ManualResetEvent(False)
+        Dim failure As Exception = Nothing
         Dim t As New Thread(
             Sub()
-                AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
-                host = New Control()
-                host.CreateControl()
-                Dim answerer As New System.Windows.Forms.Timer With {.Interval = 50}
-                AddHandler answerer.Tick, AddressOf AnswerPrompt
-                answerer.Start()
-                ready.Set()
+                Try
+                    AddHandler Application.ThreadException, Sub(s, e) Errors.Add(e.Exception)
+                    host = New Control()
+                    host.CreateControl()
+                    Dim answerer As New System.Windows.Forms.Timer With {.Interval = 50}
+                    AddHandler answerer.Tick, AddressOf AnswerPrompt
+                    answerer.Start()
+                Catch ex As Exception
+                    host = Nothing
+                    failure = ex
+                    Return
+                Finally
+                    ready.Set()
+                End Try
                 Application.Run()
             End Sub)
         t.SetApartmentState(ApartmentState.STA)
         t.IsBackground = True
         t.Start()
         ready.WaitOne()
+        ' Without an X display (see the README's command) the tests fail here rather than wait forever.
+        If failure IsNot Nothing Then Throw failure
     End Sub
 
     Public Sub Run(ByVal action As Action)
