@@ -16,10 +16,14 @@ Public Module dbUtilities
         End Get
     End Property
 
-    Private Function FillTable(ByVal sql As String) As DataTable
+    ''' <summary>The rows of a query; the values bind as @p0, @p1, ...</summary>
+    Public Function FillTable(ByVal sql As String, ByVal ParamArray values() As Object) As DataTable
         Dim table As New DataTable
         Using con As New SqlConnection(CnString)
             Using adapter As New SqlDataAdapter(sql, con)
+                For i = 0 To values.Length - 1
+                    adapter.SelectCommand.Parameters.AddWithValue("@p" & i, values(i))
+                Next
                 adapter.Fill(table)
             End Using
         End Using

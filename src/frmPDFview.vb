@@ -1,16 +1,9 @@
-Imports System.Data.SqlClient
 ''' <summary>
 ''' The files stored for the LPO in txtinvoicepfr (FileStore); the chosen one opens through LPOList.downLoadFile.
 ''' </summary>
 Public Class frmPDFview
     Private Sub txtinvoicepfr_TextChanged(sender As Object, e As EventArgs) Handles txtinvoicepfr.TextChanged
-        Dim files As New DataTable
-        Using con As New SqlConnection(dbUtilities.CnString)
-            Dim adapter As New SqlDataAdapter("SELECT FileId, FileName, FileType, AddedOn FROM FileStore WHERE LPOPFX = @LPOPFX ORDER BY FileId", con)
-            adapter.SelectCommand.Parameters.AddWithValue("@LPOPFX", txtinvoicepfr.Text)
-            adapter.Fill(files)
-        End Using
-        DataGridView1.DataSource = files
+        DataGridView1.DataSource = dbUtilities.FillTable("SELECT FileId, FileName, FileType, AddedOn FROM FileStore WHERE LPOPFX = @p0 ORDER BY FileId", txtinvoicepfr.Text)
     End Sub
 
     Private Sub btnOpen_Click(sender As Object, e As EventArgs) Handles btnOpen.Click, DataGridView1.CellDoubleClick

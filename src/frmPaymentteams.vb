@@ -19,13 +19,7 @@ Public Class frmPaymentteams
     End Sub
 
     Private Sub loaddata() Handles txtinvoicepfr.TextChanged
-        Dim payments As New DataTable
-        Using con As New SqlConnection(dbUtilities.CnString)
-            Dim adapter As New SqlDataAdapter("SELECT FileId, Paymentpercentage, Paymentamount, Paymentdisciption, Paymentcomment, PaymentStatus FROM PaymentStore WHERE LPOPFX = @LPOPFX", con)
-            adapter.SelectCommand.Parameters.AddWithValue("@LPOPFX", txtinvoicepfr.Text)
-            adapter.Fill(payments)
-        End Using
-        GridControl1.DataSource = payments
+        GridControl1.DataSource = dbUtilities.FillTable("SELECT FileId, Paymentpercentage, Paymentamount, Paymentdisciption, Paymentcomment, PaymentStatus FROM PaymentStore WHERE LPOPFX = @p0", txtinvoicepfr.Text)
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
