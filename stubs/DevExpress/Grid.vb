@@ -233,9 +233,14 @@ Namespace DevExpress.XtraGrid.Views.Grid
             ed.Focus()
         End Sub
 
-        ''' <summary>Writes the in-place editor's value into its row.</summary>
+        ''' <summary>
+        ''' Writes the in-place editor's value into its row, inside the row's edit: as in the real grid, the row stays
+        ''' where it is, even when it no longer matches the filter or sort, until the rows are reloaded.
+        ''' </summary>
         Public Sub PostEditor()
-            If _editor IsNot Nothing Then SetRowCellValue(_editRow, _editColumn.FieldName, _editor.EditValue)
+            If _editor Is Nothing OrElse _editRow >= RowCount Then Return
+            _view(_editRow).BeginEdit()
+            _view(_editRow)(_editColumn.FieldName) = If(_editor.EditValue, DBNull.Value)
         End Sub
 
         Private Sub EditorChanged(ed As ComboBoxEdit)
