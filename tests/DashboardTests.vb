@@ -20,14 +20,14 @@ Public Class DashboardTests
                               Next
                               Return r.ToArray()
                           End Function)
+        Assert.Equal(New Object() {"Total LPO:- 6 Approved LPO:- 2 Pending LPO:- 1 Completed LPO:- 1 Declined LPO:- 2",
+                                   "Alpha A-1 Vend 10|Alpha A-1 Vend 20|Alpha A-3 Vend 30",
+                                   "True A-1:Approved,A-2:Approved", "True A-3:Pending"}, seen)
         ' A status change in the list the Pending tile opened: stored, alerted, and the row leaves the list.
         UI.Answer("Yes")
         UI.Run(Sub() UI.PickValue(LPO_system.My.MyProject.Forms.LPOList.GridView1, 0, "LPOStatus", "Approved"))
         Assert.Equal("System  Admin|Approved|3", String.Join("|", Db.Table("SELECT ApprovedName, LPOStatus, notification FROM Invoice WHERE LPOPFX = 'A-3'").Rows(0).ItemArray))
         Assert.NotNull(UI.LastAlert())
         Assert.Equal(0, UI.Run(Function() LPO_system.My.MyProject.Forms.LPOList.GridView1.RowCount))
-        Assert.Equal(New Object() {"Total LPO:- 6 Approved LPO:- 2 Pending LPO:- 1 Completed LPO:- 1 Declined LPO:- 2",
-                                   "Alpha A-1 Vend 10|Alpha A-1 Vend 20|Alpha A-3 Vend 30",
-                                   "True A-1:Approved,A-2:Approved", "True A-3:Pending"}, seen)
     End Sub
 End Class
