@@ -85,21 +85,21 @@ Public Class ChooseCompany
                     .companyid.Text = read.Item("Company_ID").ToString
                     .CompanyPre.Text = read.Item("CompanyPre").ToString
                     .CompanyPreauto.Text = read.Item("CompanyPreauto").ToString
-                    Using ms As New MemoryStream(Image, 0, Image.Length)
-                        ms.Write(Image, 0, Image.Length)
-                        .PictureBox2.BackgroundImage = System.Drawing.Image.FromStream(ms, True)
-                    End Using
+                    ' ms stays open, as the background image needs its stream while it is used.
+                    Dim ms As New MemoryStream(Image, 0, Image.Length)
+                    ms.Write(Image, 0, Image.Length)
+                    ms.Position = 0
+                    .PictureBox2.BackgroundImage = System.Drawing.Image.FromStream(ms, True)
                     hideuserbutton()
                     .Show()
                 End With
 
             End While
+            Me.Close()
         Else
             con.Close()
         End If
         con.Close()
-        ' With no matching row, this form still closes and the main window is not shown.
-        Me.Close()
 
     End Sub
     Private Sub Company2image_Click(sender As Object, e As EventArgs) Handles Company2image.Click
@@ -120,19 +120,20 @@ Public Class ChooseCompany
                     .companyid.Text = read.Item("Company_ID").ToString
                     .CompanyPre.Text = read.Item("CompanyPre").ToString
                     .CompanyPreauto.Text = read.Item("CompanyPreauto").ToString
-                    Using ms As New MemoryStream(Image, 0, Image.Length)
-                        ms.Write(Image, 0, Image.Length)
-                        .PictureBox2.BackgroundImage = System.Drawing.Image.FromStream(ms, True)
-                    End Using
+                    ' ms stays open, as the background image needs its stream while it is used.
+                    Dim ms As New MemoryStream(Image, 0, Image.Length)
+                    ms.Write(Image, 0, Image.Length)
+                    ms.Position = 0
+                    .PictureBox2.BackgroundImage = System.Drawing.Image.FromStream(ms, True)
                     hideuserbutton()
                     .Show()
                 End With
 
             End While
+            Me.Close()
         Else
             con.Close()
         End If
         con.Close()
-        Me.Close()
     End Sub
 End Class

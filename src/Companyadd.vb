@@ -15,9 +15,9 @@ Public Class Companyadd
         End If
     End Sub
     Private Sub save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save.Click
-        ' If any one of the seven boxes is empty, all seven get the same error mark and nothing is
-        ' saved.
-        If (companyname.Text = "" Or companyaddress.Text = "" Or companyphone.Text = "" Or email.Text = "" Or faxNo.Text = "" Or companyper.Text = "" Or CompanyPreautoTextBox1.Text = "") Then
+        ' If any one of the seven boxes or the logo is empty, all eight get the same error mark and
+        ' nothing is saved.
+        If (companyname.Text = "" Or companyaddress.Text = "" Or companyphone.Text = "" Or email.Text = "" Or faxNo.Text = "" Or companyper.Text = "" Or CompanyPreautoTextBox1.Text = "" Or PictureBox1.Image Is Nothing) Then
             ErrorProvider1.SetError(companyname, "Mandatory field.")
             ErrorProvider1.SetError(companyaddress, "Mandatory field.")
             ErrorProvider1.SetError(companyphone, "Mandatory field.")
@@ -25,6 +25,7 @@ Public Class Companyadd
             ErrorProvider1.SetError(email, "Mandatory field.")
             ErrorProvider1.SetError(faxNo, "Mandatory field.")
             ErrorProvider1.SetError(CompanyPreautoTextBox1, "Mandatory field.")
+            ErrorProvider1.SetError(lnkBrowse, "Mandatory field.")
         Else
             ErrorProvider1.Clear()
             dbUtilities.ExecuteSQLQuery("SELECT * FROM CompanyProfile")
@@ -45,10 +46,8 @@ Public Class Companyadd
             cmd.Parameters.AddWithValue("@comapanyemail", email.Text)
             cmd.Parameters.AddWithValue("@companyfaxno", faxNo.Text)
             Dim ms As New IO.MemoryStream()
-            ' A logo must be picked first: with no image loaded, PictureBox1.Image is Nothing and
-            ' this call throws before the insert runs.
             PictureBox1.Image.Save(ms, PictureBox1.Image.RawFormat)
-            Dim data As Byte() = ms.GetBuffer
+            Dim data As Byte() = ms.ToArray
             Dim p As New SqlParameter("@CompanyLogo", SqlDbType.Image)
             p.Value = data
             cmd.Parameters.Add(p)

@@ -90,25 +90,27 @@ Public Class LPOList
             sCnString = dbUtilities.CnString
             Dim sqlCn As SqlConnection
             sqlCn = New SqlConnection(sCnString)
-            sqlCn.Open()
-            Dim sqlCm As SqlCommand
-            sqlCm = New SqlCommand(sSQL, sqlCn)
+            Using sqlCn
+                sqlCn.Open()
+                Dim sqlCm As SqlCommand
+                sqlCm = New SqlCommand(sSQL, sqlCn)
 
 
-            bytFile = sqlCm.ExecuteScalar
-            sFile = Application.StartupPath & "\" & sFileName
-            If Not bytFile Is Nothing Then
-                Using oFS = New System.IO.FileStream(sFileName, System.IO.FileMode.Create, System.IO.FileAccess.Write)
-                    oFS.Write(bytFile, 0, bytFile.Length)
-                    oFS.Flush()
-                    oFS.Close()
+                bytFile = sqlCm.ExecuteScalar
+                sFile = System.IO.Path.Combine(Application.StartupPath, sFileName)
+                If Not bytFile Is Nothing Then
+                    Using oFS = New System.IO.FileStream(sFile, System.IO.FileMode.Create, System.IO.FileAccess.Write)
+                        oFS.Write(bytFile, 0, bytFile.Length)
+                        oFS.Flush()
+                        oFS.Close()
 
-                End Using
-                ShellEx(Me.Handle, "Open", sFileName, String.Empty, String.Empty, 10)
-            End If
+                    End Using
+                    ShellEx(Me.Handle, "Open", sFile, String.Empty, String.Empty, 10)
+                End If
 
 
-            sqlCn.Close()
+                sqlCn.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message)
@@ -190,8 +192,8 @@ Public Class LPOList
 
                     End If
 
-                    loaddata()
                     Alert("Record '" & GridView1.GetFocusedRowCellValue("LPOStatus") & "' successfully", frmAlert.alertTypeEnum.Success)
+                    loaddata()
 
                 End If
             End If
@@ -210,9 +212,9 @@ Public Class LPOList
                         dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser.Text) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='2' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     End If
-                    loaddata()
-
                     Alert("Record '" & GridView1.GetFocusedRowCellValue("LPOStatus") & "' successfully", frmAlert.alertTypeEnum.Success)
+
+                    loaddata()
                 End If
             End If
         End If

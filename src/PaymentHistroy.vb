@@ -48,26 +48,27 @@ Alias "ShellExecuteA" (ByVal hWnd As Integer,
         Try
             Dim s As String
             s = "Select ImageData from PaymentStore WHERE FileId=" & iFileId
-            Dim connection As New SqlConnection(dbUtilities.CnString)
-            connection.Open()
-            Dim command As SqlCommand = New SqlCommand(s, connection)
-            Dim MyData() As Byte = command.ExecuteScalar
-            Dim sLocalName As String = Path.GetFileName(sFileName)
-            Dim sFullPath As String = System.Windows.Forms.Application.StartupPath & "\" & sLocalName
-            If MyData IsNot Nothing Then
-                Using fs As New FileStream(sLocalName, FileMode.Create, FileAccess.Write)
-                    fs.Write(MyData, 0, MyData.Length)
-                    fs.Flush()
-                    fs.Close()
-                End Using
-                Dim hWnd As Integer = Handle
-                Dim lpOperation As String = "Open"
-                Dim lpParameters As String = String.Empty
-                Dim lpDirectory As String = String.Empty
-                Dim nShowCmd As Integer = 10
-                Dim retCode As Integer = ShellEx(hWnd, lpOperation, sLocalName, lpParameters, lpDirectory, nShowCmd)
-            End If
-            connection.Close()
+            Using connection As New SqlConnection(dbUtilities.CnString)
+                connection.Open()
+                Dim command As SqlCommand = New SqlCommand(s, connection)
+                Dim MyData() As Byte = command.ExecuteScalar
+                Dim sLocalName As String = Path.GetFileName(sFileName)
+                Dim sFullPath As String = Path.Combine(System.Windows.Forms.Application.StartupPath, sLocalName)
+                If MyData IsNot Nothing Then
+                    Using fs As New FileStream(sFullPath, FileMode.Create, FileAccess.Write)
+                        fs.Write(MyData, 0, MyData.Length)
+                        fs.Flush()
+                        fs.Close()
+                    End Using
+                    Dim hWnd As Integer = Handle
+                    Dim lpOperation As String = "Open"
+                    Dim lpParameters As String = String.Empty
+                    Dim lpDirectory As String = String.Empty
+                    Dim nShowCmd As Integer = 10
+                    Dim retCode As Integer = ShellEx(hWnd, lpOperation, sFullPath, lpParameters, lpDirectory, nShowCmd)
+                End If
+                connection.Close()
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message)

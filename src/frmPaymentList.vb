@@ -24,8 +24,10 @@ Public Class frmPaymentList
         If GridView1.RowCount > 0 Then
             For I = 0 To GridView1.RowCount - 1
                 Dim K As Double = 0
-                K = GridView1.GetRowCellValue(I, "Paymentpercentage").ToString
-                K = K * GridView1.GetRowCellValue(I, "Totalprice").ToString / 100
+                If IsNumeric(GridView1.GetRowCellValue(I, "Paymentpercentage")) And IsNumeric(GridView1.GetRowCellValue(I, "Totalprice")) Then
+                    K = GridView1.GetRowCellValue(I, "Paymentpercentage").ToString
+                    K = K * GridView1.GetRowCellValue(I, "Totalprice").ToString / 100
+                End If
 
                 If GridView1.GetRowCellValue(I, "Paymentamount").ToString = Nothing Then
                     GridView1.SetRowCellValue(I, "Paymentamount", K)
@@ -43,20 +45,21 @@ Public Class frmPaymentList
     Public Sub downLoadFile(ByVal iFileId As Long, ByVal sFileName As String, ByVal sFileExtension As String)
         Try
             Dim sSQL As String = "Select ImageData from PaymentStore WHERE FileId=" & iFileId
-            Dim sCon As SqlConnection = New SqlConnection(CnString)
-            sCon.Open()
-            Dim oReader As Byte()
-            oReader = New SqlCommand(sSQL, sCon).ExecuteScalar
-            Dim sPath As String = Application.StartupPath & "\" & sFileName
-            If Not oReader Is Nothing Then
-                Using fs As FileStream = New FileStream(sFileName, FileMode.Create, FileAccess.Write)
-                    fs.Write(oReader, 0, oReader.Length)
-                    fs.Flush()
-                    fs.Close()
-                End Using
-                Dim nret As Integer = ShellEx(Me.Handle, "Open", sFileName, String.Empty, String.Empty, 10)
-            End If
-            sCon.Close()
+            Using sCon As SqlConnection = New SqlConnection(CnString)
+                sCon.Open()
+                Dim oReader As Byte()
+                oReader = New SqlCommand(sSQL, sCon).ExecuteScalar
+                Dim sPath As String = Path.Combine(Application.StartupPath, sFileName)
+                If Not oReader Is Nothing Then
+                    Using fs As FileStream = New FileStream(sPath, FileMode.Create, FileAccess.Write)
+                        fs.Write(oReader, 0, oReader.Length)
+                        fs.Flush()
+                        fs.Close()
+                    End Using
+                    Dim nret As Integer = ShellEx(Me.Handle, "Open", sPath, String.Empty, String.Empty, 10)
+                End If
+                sCon.Close()
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message)
         End Try
@@ -144,7 +147,7 @@ Public Class frmPaymentList
                     Dim DefaultR As String = "1"
 
                     Dim MyAnswer As Object = InputBox(Prompt, Title, DefaultR)
-                    If MyAnswer IsNot String.Empty Then
+                    If MyAnswer <> String.Empty Then
                         Dim sql As String
                         ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                         If sqlDT.Rows.Count > 0 Then
@@ -245,11 +248,11 @@ Public Class frmPaymentList
             OpenFileDialog1.Filter = "PDF document(*.pdf)|*.pdf"
             If OpenFileDialog1.ShowDialog = DialogResult.OK And Not OpenFileDialog1.FileName Is String.Empty Then
                 attachment.Text = OpenFileDialog1.FileName
-            End If
 
-            uploadpdf(GridView1.GetFocusedRowCellValue("FileId").ToString)
-            attachment.Text = String.Empty
-            Alert("Record Updated successfully", frmAlert.alertTypeEnum.Success)
+                uploadpdf(GridView1.GetFocusedRowCellValue("FileId").ToString)
+                attachment.Text = String.Empty
+                Alert("Record Updated successfully", frmAlert.alertTypeEnum.Success)
+            End If
         End If
 
 

@@ -62,6 +62,9 @@ Public Class CompanyTests
                               Next
                               Press(f, "save")
                               Dim marks = String.Join(",", Boxes(f).Select(Function(b) f.ErrorProvider1.GetError(b)).Distinct())
+                              f.CompanyPreautoTextBox1.Text = "7"
+                              Press(f, "save") ' seven boxes, no logo
+                              Dim logoMark = f.ErrorProvider1.GetError(f.lnkBrowse)
                               Press(f, "reset")
                               Dim cleared = Boxes(f).All(Function(b) b.Text = "")
                               Dim keys = String.Join(",", {"5"c, "a"c, "-"c, ChrW(8)}.Select(
@@ -71,9 +74,9 @@ Public Class CompanyTests
                                       Return e.Handled
                                   End Function))
                               Press(f, "Guna2Button1")
-                              Return {marks, cleared, keys, LPO_system.My.MyProject.Forms.Login.Visible, Application.OpenForms.OfType(Of Companyadd).Any()}
+                              Return {marks, logoMark, cleared, keys, LPO_system.My.MyProject.Forms.Login.Visible, Application.OpenForms.OfType(Of Companyadd).Any()}
                           End Function)
-        Assert.Equal(New Object() {"Mandatory field.", True, "False,True,True,False", True, False}, seen)
+        Assert.Equal(New Object() {"Mandatory field.", "Mandatory field.", True, "False,True,True,False", True, False}, seen)
         Assert.Equal(0, CInt(Db.Scalar("SELECT COUNT(*) FROM CompanyProfile")))
     End Sub
 

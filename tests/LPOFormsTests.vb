@@ -74,21 +74,22 @@ Public Class LPOFormsTests
         Assert.Equal("A-1|System  Admin|1,2", UI.Run(Function() p.txtinvoicepfr.Text & "|" & p.txtusername.Text & "|" &
                                                 String.Join(",", p.DataGridView1.Rows.Cast(Of DataGridViewRow)().Select(Function(x) x.Cells("FileId").Value))))
         UI.Answer("OK") ' for an error prompt, which must not come
+        Dim written = Path.Combine(Application.StartupPath, "lpo-t2.pdf")
         Try
             UI.Run(Sub()
                        p.DataGridView1.CurrentCell = p.DataGridView1.Rows(0).Cells(0)
                        p.btnOpen.PerformClick()
                    End Sub)
-            Assert.Equal(New Byte() {1, 2, 3, 4, 5, 6}, File.ReadAllBytes("lpo-t2.pdf"))
+            Assert.Equal(New Byte() {1, 2, 3, 4, 5, 6}, File.ReadAllBytes(written))
             ' The second file of the same name, shorter, replaces the first one's bytes.
             UI.Run(Sub()
                        p.DataGridView1.CurrentCell = p.DataGridView1.Rows(1).Cells(0)
                        p.btnOpen.PerformClick()
                    End Sub)
-            Assert.Equal(New Byte() {9, 9}, File.ReadAllBytes("lpo-t2.pdf"))
+            Assert.Equal(New Byte() {9, 9}, File.ReadAllBytes(written))
             Assert.Empty(UI.Prompts)
         Finally
-            File.Delete("lpo-t2.pdf")
+            File.Delete(written)
         End Try
     End Sub
 End Class

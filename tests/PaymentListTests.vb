@@ -25,12 +25,13 @@ Public Class PaymentListTests
     Public Sub ListShowsCompanyPaymentsWithAmounts()
         UI.Reset()
         Seed()
+        Db.Exec("INSERT INTO PaymentStore (LPOPFX, PaymentStatus) VALUES ('A-2', 'Pending')") ' no percentage: no amount to work out
         Dim shown = UI.Run(Function()
                                UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                Dim v = Forms.frmPaymentList.GridView1
-                               Return Ids(v) & ";" & String.Join(",", {1, 2, 3}.Select(Function(id) v.GetRowCellValue(RowOf(v, id), "Paymentamount").ToString()))
+                               Return Ids(v) & ";" & String.Join(",", {1, 2, 3, 5}.Select(Function(id) v.GetRowCellValue(RowOf(v, id), "Paymentamount").ToString()))
                            End Function)
-        Assert.Equal("1,2,3;100,123,1000", shown)
+        Assert.Equal("1,2,3,5;100,123,1000,0", shown)
         LPO_system.My.MySettings.Default.LOGGED_USER_TYPE = "Finance"
         Dim finance = UI.Run(Function()
                                  Forms.frmPaymentList.Close()
@@ -76,7 +77,7 @@ Public Class PaymentListTests
         Seed()
         Dim data As Byte() = {37, 80, 68, 70, 1, 2}
         Db.Exec("UPDATE PaymentStore SET FileName = 't3-pay.pdf', FileType = '.pdf', ImageData = @p0 WHERE FileId = 2", data)
-        Dim written = Path.Combine(Environment.CurrentDirectory, "t3-pay.pdf")
+        Dim written = Path.Combine(System.Windows.Forms.Application.StartupPath, "t3-pay.pdf")
         File.WriteAllBytes(written, New Byte(99) {}) ' an earlier, longer copy of the same name
         Try
             UI.Run(Sub()
@@ -142,7 +143,7 @@ Public Class PaymentListTests
         Seed()
         Dim data As Byte() = {1, 2, 3}
         Db.Exec("UPDATE PaymentStore SET FileName = 't3-hist.pdf', FileType = '.pdf', ImageData = @p0 WHERE FileId = 3", data)
-        Dim written = Path.Combine(Environment.CurrentDirectory, "t3-hist.pdf")
+        Dim written = Path.Combine(System.Windows.Forms.Application.StartupPath, "t3-hist.pdf")
         File.WriteAllBytes(written, New Byte(99) {})
         Try
             Dim shown = UI.Run(Function()
