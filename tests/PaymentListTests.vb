@@ -25,7 +25,7 @@ Public Class PaymentListTests
     Public Sub ListShowsCompanyPaymentsWithAmounts()
         UI.Reset()
         Seed()
-        Db.Exec("INSERT INTO PaymentStore (LPOPFX, PaymentStatus) VALUES ('A-2', 'Pending')") ' no percentage: no amount to work out
+        Db.Exec("INSERT INTO PaymentStore (LPOPFX, PaymentStatus) VALUES ('A-2', 'Pending')") ' no percentage: amount 0
         Dim shown = UI.Run(Function()
                                UI.OpenFromMainWindow(Function(m) m.btnPaymentList)
                                Dim v = Forms.frmPaymentList.GridView1
