@@ -33,7 +33,7 @@ Partial Class Companyadd
         Me.save = New Guna.UI2.WinForms.Guna2Button()
         Me.reset = New Guna.UI2.WinForms.Guna2Button()
         Me.PictureBox1 = New System.Windows.Forms.PictureBox()
-        Me.companyper = New Guna.UI2.WinForms.Guna2TextBox()
+        Me.companypre = New Guna.UI2.WinForms.Guna2TextBox()
         Me.FlatLabel5 = New FlatLabel()
         Me.FlatLabel4 = New FlatLabel()
         Me.FlatLabel3 = New FlatLabel()
@@ -175,27 +175,27 @@ Partial Class Companyadd
         Me.PictureBox1.TabIndex = 71
         Me.PictureBox1.TabStop = False
         '
-        'companyper
+        'companypre
         '
-        Me.companyper.Cursor = System.Windows.Forms.Cursors.IBeam
-        Me.companyper.DefaultText = ""
-        Me.companyper.DisabledState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer))
-        Me.companyper.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer))
-        Me.companyper.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
-        Me.companyper.DisabledState.Parent = Me.companyper
-        Me.companyper.DisabledState.PlaceholderForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
-        Me.companyper.FocusedState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(148, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.companyper.FocusedState.Parent = Me.companyper
-        Me.companyper.HoverState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(148, Byte), Integer), CType(CType(255, Byte), Integer))
-        Me.companyper.HoverState.Parent = Me.companyper
-        Me.companyper.Location = New System.Drawing.Point(119, 153)
-        Me.companyper.Name = "companyper"
-        Me.companyper.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
-        Me.companyper.PlaceholderText = ""
-        Me.companyper.SelectedText = ""
-        Me.companyper.ShadowDecoration.Parent = Me.companyper
-        Me.companyper.Size = New System.Drawing.Size(54, 23)
-        Me.companyper.TabIndex = 75
+        Me.companypre.Cursor = System.Windows.Forms.Cursors.IBeam
+        Me.companypre.DefaultText = ""
+        Me.companypre.DisabledState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer), CType(CType(208, Byte), Integer))
+        Me.companypre.DisabledState.FillColor = System.Drawing.Color.FromArgb(CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer), CType(CType(226, Byte), Integer))
+        Me.companypre.DisabledState.ForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.companypre.DisabledState.Parent = Me.companypre
+        Me.companypre.DisabledState.PlaceholderForeColor = System.Drawing.Color.FromArgb(CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer), CType(CType(138, Byte), Integer))
+        Me.companypre.FocusedState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(148, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.companypre.FocusedState.Parent = Me.companypre
+        Me.companypre.HoverState.BorderColor = System.Drawing.Color.FromArgb(CType(CType(94, Byte), Integer), CType(CType(148, Byte), Integer), CType(CType(255, Byte), Integer))
+        Me.companypre.HoverState.Parent = Me.companypre
+        Me.companypre.Location = New System.Drawing.Point(119, 153)
+        Me.companypre.Name = "companypre"
+        Me.companypre.PasswordChar = Global.Microsoft.VisualBasic.ChrW(0)
+        Me.companypre.PlaceholderText = ""
+        Me.companypre.SelectedText = ""
+        Me.companypre.ShadowDecoration.Parent = Me.companypre
+        Me.companypre.Size = New System.Drawing.Size(54, 23)
+        Me.companypre.TabIndex = 75
         '
         'FlatLabel5
         '
@@ -376,7 +376,7 @@ Partial Class Companyadd
         Me.Controls.Add(Me.FlatLabel6)
         Me.Controls.Add(Me.CompanyPreautoTextBox1)
         Me.Controls.Add(Me.Guna2Button1)
-        Me.Controls.Add(Me.companyper)
+        Me.Controls.Add(Me.companypre)
         Me.Controls.Add(Me.FlatLabel5)
         Me.Controls.Add(Me.reset)
         Me.Controls.Add(Me.save)
@@ -413,7 +413,7 @@ Partial Class Companyadd
     Friend WithEvents ErrorProvider1 As ErrorProvider
     Private WithEvents reset As Guna.UI2.WinForms.Guna2Button
     Private WithEvents save As Guna.UI2.WinForms.Guna2Button
-    Friend WithEvents companyper As Guna.UI2.WinForms.Guna2TextBox
+    Friend WithEvents companypre As Guna.UI2.WinForms.Guna2TextBox
     Friend WithEvents FlatLabel5 As FlatLabel
     Private WithEvents Guna2Button1 As Guna.UI2.WinForms.Guna2Button
     Friend WithEvents CompanyPreautoTextBox1 As Guna.UI2.WinForms.Guna2TextBox

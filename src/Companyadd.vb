@@ -17,11 +17,11 @@ Public Class Companyadd
     Private Sub save_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles save.Click
         ' If any one of the seven boxes or the logo is empty, all eight get the same error mark and
         ' nothing is saved.
-        If (companyname.Text = "" Or companyaddress.Text = "" Or companyphone.Text = "" Or email.Text = "" Or faxNo.Text = "" Or companyper.Text = "" Or CompanyPreautoTextBox1.Text = "" Or PictureBox1.Image Is Nothing) Then
+        If (companyname.Text = "" Or companyaddress.Text = "" Or companyphone.Text = "" Or email.Text = "" Or faxNo.Text = "" Or companypre.Text = "" Or CompanyPreautoTextBox1.Text = "" Or PictureBox1.Image Is Nothing) Then
             ErrorProvider1.SetError(companyname, "Mandatory field.")
             ErrorProvider1.SetError(companyaddress, "Mandatory field.")
             ErrorProvider1.SetError(companyphone, "Mandatory field.")
-            ErrorProvider1.SetError(companyper, "Mandatory field.")
+            ErrorProvider1.SetError(companypre, "Mandatory field.")
             ErrorProvider1.SetError(email, "Mandatory field.")
             ErrorProvider1.SetError(faxNo, "Mandatory field.")
             ErrorProvider1.SetError(CompanyPreautoTextBox1, "Mandatory field.")
@@ -31,19 +31,18 @@ Public Class Companyadd
             dbUtilities.ExecuteSQLQuery("SELECT * FROM CompanyProfile")
             Dim con As New SqlConnection(dbUtilities.CnString)
             con.Open()
-            ' The names in VALUES must match the ones added below exactly, including the spelling
-            ' @comapanyemail.
-            Dim sql As String = "INSERT INTO CompanyProfile (CompanyName, CompanyLogo, CompanyPre, CompanyPreauto, CompanyAdd, CompanyPhone, CompanyEmail, CompanyFaxNo) VALUES(@CompanyName,@CompanyLogo,@CompanyPre,@CompanyPreauto,@CompanyAdd,@CompanyPhone,@comapanyemail,@companyfaxno)"
+            ' The names in VALUES must match the ones added below exactly.
+            Dim sql As String = "INSERT INTO CompanyProfile (CompanyName, CompanyLogo, CompanyPre, CompanyPreauto, CompanyAdd, CompanyPhone, CompanyEmail, CompanyFaxNo) VALUES(@CompanyName,@CompanyLogo,@CompanyPre,@CompanyPreauto,@CompanyAdd,@CompanyPhone,@companyemail,@companyfaxno)"
             Dim cmd As New SqlCommand(sql, con)
             cmd.Parameters.AddWithValue("@CompanyName", companyname.Text)
-            cmd.Parameters.AddWithValue("@CompanyPre", companyper.Text)
+            cmd.Parameters.AddWithValue("@CompanyPre", companypre.Text)
             If (CompanyPreautoTextBox1.Text = "") Then
                 CompanyPreautoTextBox1.Text = "1"
             End If
             cmd.Parameters.AddWithValue("@CompanyPreauto", CompanyPreautoTextBox1.Text)
             cmd.Parameters.AddWithValue("@CompanyAdd", companyaddress.Text)
             cmd.Parameters.AddWithValue("@CompanyPhone", companyphone.Text)
-            cmd.Parameters.AddWithValue("@comapanyemail", email.Text)
+            cmd.Parameters.AddWithValue("@companyemail", email.Text)
             cmd.Parameters.AddWithValue("@companyfaxno", faxNo.Text)
             Dim ms As New IO.MemoryStream()
             PictureBox1.Image.Save(ms, PictureBox1.Image.RawFormat)
@@ -82,7 +81,7 @@ Public Class Companyadd
         companyname.Text = String.Empty
         companyaddress.Text = String.Empty
         companyphone.Text = String.Empty
-        companyper.Text = String.Empty
+        companypre.Text = String.Empty
         CompanyPreautoTextBox1.Text = String.Empty
         email.Text = String.Empty
         faxNo.Text = String.Empty

@@ -46,7 +46,7 @@ Partial Class LPOList
         Dim SerializableAppearanceObject16 As DevExpress.Utils.SerializableAppearanceObject = New DevExpress.Utils.SerializableAppearanceObject()
         Me.Panel2 = New System.Windows.Forms.Panel()
         Me.Panel3 = New System.Windows.Forms.Panel()
-        Me.DataGridView1 = New DevExpress.XtraGrid.GridControl()
+        Me.GridControl1 = New DevExpress.XtraGrid.GridControl()
         Me.GridView1 = New DevExpress.XtraGrid.Views.Grid.GridView()
         Me.LPOPFX = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.InvoiceID = New DevExpress.XtraGrid.Columns.GridColumn()
@@ -85,7 +85,7 @@ Partial Class LPOList
         Me.GridColumn2 = New DevExpress.XtraGrid.Columns.GridColumn()
         Me.Panel2.SuspendLayout()
         Me.Panel3.SuspendLayout()
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.GridControl1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemMemoEdit1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.RepositoryItemComboBox1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -110,30 +110,30 @@ Partial Class LPOList
         '
         'Panel3
         '
-        Me.Panel3.Controls.Add(Me.DataGridView1)
+        Me.Panel3.Controls.Add(Me.GridControl1)
         Me.Panel3.Dock = System.Windows.Forms.DockStyle.Fill
         Me.Panel3.Location = New System.Drawing.Point(0, 37)
         Me.Panel3.Name = "Panel3"
         Me.Panel3.Size = New System.Drawing.Size(985, 413)
         Me.Panel3.TabIndex = 2
         '
-        'DataGridView1
+        'GridControl1
         '
-        Me.DataGridView1.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.DataGridView1.Location = New System.Drawing.Point(0, 0)
-        Me.DataGridView1.MainView = Me.GridView1
-        Me.DataGridView1.Name = "DataGridView1"
-        Me.DataGridView1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemButtonEdit1, Me.RepositoryItemComboBox1, Me.RepositoryItemButtonEdit2, Me.RepositoryItemMemoEdit1, Me.RepositoryItemButtonEdit3, Me.ButtonEdit4})
-        Me.DataGridView1.Size = New System.Drawing.Size(985, 413)
-        Me.DataGridView1.TabIndex = 1
-        Me.DataGridView1.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView1})
+        Me.GridControl1.Dock = System.Windows.Forms.DockStyle.Fill
+        Me.GridControl1.Location = New System.Drawing.Point(0, 0)
+        Me.GridControl1.MainView = Me.GridView1
+        Me.GridControl1.Name = "GridControl1"
+        Me.GridControl1.RepositoryItems.AddRange(New DevExpress.XtraEditors.Repository.RepositoryItem() {Me.RepositoryItemButtonEdit1, Me.RepositoryItemComboBox1, Me.RepositoryItemButtonEdit2, Me.RepositoryItemMemoEdit1, Me.RepositoryItemButtonEdit3, Me.ButtonEdit4})
+        Me.GridControl1.Size = New System.Drawing.Size(985, 413)
+        Me.GridControl1.TabIndex = 1
+        Me.GridControl1.ViewCollection.AddRange(New DevExpress.XtraGrid.Views.Base.BaseView() {Me.GridView1})
         '
         'GridView1
         '
         Me.GridView1.Appearance.Row.Options.UseTextOptions = True
         Me.GridView1.Appearance.Row.TextOptions.WordWrap = CType(2, DevExpress.Utils.WordWrap)
         Me.GridView1.Columns.AddRange(New DevExpress.XtraGrid.Columns.GridColumn() {Me.LPOPFX, Me.InvoiceID, Me.CompanyID, Me.VendorID, Me.USER_ID, Me.Startdate, Me.Enddate, Me.Createdate, Me.VendorName, Me.LPOStatus, Me.ProjectsName, Me.Paymenttype, Me.Totalprice, Me.Quotationref, Me.UserName, Me.ApprovedName, Me.DeclinedorCompletedName, Me.Comments, Me.Attachment, Me.Print, Me.Delete, Me.Edit})
-        Me.GridView1.GridControl = Me.DataGridView1
+        Me.GridView1.GridControl = Me.GridControl1
         Me.GridView1.Name = "GridView1"
         Me.GridView1.OptionsView.RowAutoHeight = True
         Me.GridView1.OptionsView.ShowIndicator = False
@@ -469,7 +469,7 @@ Partial Class LPOList
         Me.Text = "LPO List"
         Me.Panel2.ResumeLayout(False)
         Me.Panel3.ResumeLayout(False)
-        CType(Me.DataGridView1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.GridControl1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.GridView1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RepositoryItemMemoEdit1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.RepositoryItemComboBox1, System.ComponentModel.ISupportInitialize).EndInit()
@@ -488,7 +488,7 @@ Partial Class LPOList
     Friend WithEvents Panel3 As Panel
     Friend WithEvents Timer1 As Timer
     Friend WithEvents NotifyIcon1 As NotifyIcon
-    Friend WithEvents DataGridView1 As DevExpress.XtraGrid.GridControl
+    Friend WithEvents GridControl1 As DevExpress.XtraGrid.GridControl
     Friend WithEvents GridView1 As DevExpress.XtraGrid.Views.Grid.GridView
     Friend WithEvents LPOPFX As DevExpress.XtraGrid.Columns.GridColumn
     Friend WithEvents InvoiceID As DevExpress.XtraGrid.Columns.GridColumn

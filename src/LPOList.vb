@@ -10,7 +10,7 @@ Public Class LPOList
   ByVal lpParameters As String, ByVal lpDirectory As String, _
   ByVal nShowCmd As Integer) As Integer
 
-    Private Sub InvoiceList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub LPOList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Panel1.Hide()
         Timer1.Start()
         Guna2Button3.Hide()
@@ -128,7 +128,7 @@ Public Class LPOList
 
         Dim dg As New System.Windows.Forms.DataGridView()
         FillDataGrid(sqlSTR, dg)
-        DataGridView1.DataSource = dg.DataSource
+        GridControl1.DataSource = dg.DataSource
         ExecuteSQLQuery(sqlSTR)
 
     End Sub
@@ -137,7 +137,7 @@ Public Class LPOList
 
     End Sub
 
-    Private Sub GridControl1_Click(sender As Object, e As EventArgs) Handles DataGridView1.Click
+    Private Sub GridControl1_Click(sender As Object, e As EventArgs) Handles GridControl1.Click
         Timer1.Stop()
 
         Guna2Button3.Show()

@@ -37,7 +37,7 @@ Alias "ShellExecuteA" (ByVal hWnd As Integer,
         dbUtilities.ExecuteSQLQuery(dbUtilities.sqlSTR)
     End Sub
 
-    Private Sub frmPaymentList_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub PaymentHistroy_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Panel1.Hide()
         Timer1.Start()
         Guna2Button3.Hide()
@@ -46,11 +46,11 @@ Alias "ShellExecuteA" (ByVal hWnd As Integer,
     End Sub
     Sub downLoadFile(ByVal iFileId As Long, ByVal sFileName As String, ByVal sFileExtension As String)
         Try
-            Dim s As String
-            s = "Select ImageData from PaymentStore WHERE FileId=" & iFileId
+            Dim sSQL As String
+            sSQL = "Select ImageData from PaymentStore WHERE FileId=" & iFileId
             Using connection As New SqlConnection(dbUtilities.CnString)
                 connection.Open()
-                Dim command As SqlCommand = New SqlCommand(s, connection)
+                Dim command As SqlCommand = New SqlCommand(sSQL, connection)
                 Dim MyData() As Byte = command.ExecuteScalar
                 Dim sLocalName As String = Path.GetFileName(sFileName)
                 Dim sFullPath As String = Path.Combine(System.Windows.Forms.Application.StartupPath, sLocalName)

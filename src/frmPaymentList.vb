@@ -10,27 +10,27 @@ Public Class frmPaymentList
     Private Sub loaddata()
         If My.Settings.LOGGED_USER_TYPE = "Finance" Then
             sqlSTR = " select invoice.InvoiceID, invoice.LPOPFX, PaymentStore.Paymentcomment, PaymentStore.Paymentdisciption, paymentstore.FileId,  PaymentStore.Paymentpercentage, PaymentStore.Paymentamount, PaymentStore.ApprovedUsername, PaymentStore.PaymentStatus, invoice.Totalprice, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, invoice.VendorID, customer.VendorName from PaymentStore LEFT OUTER JOIN invoice ON invoice.LPOPFX = PaymentStore.LPOPFX   LEFT OUTER JOIN customer ON invoice.VendorID = customer.VendorID   WHERE invoice.CompanyID = '" + frmMDIParent.companyid.Text + "' and PaymentStore.PaymentStatus= 'Approved'"
-            Dim TempTable As New DataGridView
-            FillDataGrid(sqlSTR, TempTable)
-            GridControl1.DataSource = TempTable.DataSource
+            Dim TempGrid As New DataGridView
+            FillDataGrid(sqlSTR, TempGrid)
+            GridControl1.DataSource = TempGrid.DataSource
             ExecuteSQLQuery(sqlSTR)
         ElseIf My.Settings.LOGGED_USER_TYPE = "Admin" Or My.Settings.LOGGED_USER_TYPE = "User" Or My.Settings.LOGGED_USER_TYPE = "Manager" Then
             sqlSTR = " select invoice.InvoiceID, invoice.LPOPFX, PaymentStore.Paymentcomment, PaymentStore.Paymentdisciption, paymentstore.FileId,  PaymentStore.Paymentpercentage, PaymentStore.Paymentamount, PaymentStore.ApprovedUsername, PaymentStore.PaymentStatus, invoice.Totalprice, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, invoice.VendorID, customer.VendorName from PaymentStore LEFT OUTER JOIN invoice ON invoice.LPOPFX = PaymentStore.LPOPFX   LEFT OUTER JOIN customer ON invoice.VendorID = customer.VendorID   WHERE invoice.CompanyID = '" + frmMDIParent.companyid.Text + "'"
-            Dim TempTable As New DataGridView
-            FillDataGrid(sqlSTR, TempTable)
-            GridControl1.DataSource = TempTable.DataSource
+            Dim TempGrid As New DataGridView
+            FillDataGrid(sqlSTR, TempGrid)
+            GridControl1.DataSource = TempGrid.DataSource
             ExecuteSQLQuery(sqlSTR)
         End If
         If GridView1.RowCount > 0 Then
             For I = 0 To GridView1.RowCount - 1
-                Dim K As Double = 0
+                Dim amount As Double = 0
                 If IsNumeric(GridView1.GetRowCellValue(I, "Paymentpercentage")) And IsNumeric(GridView1.GetRowCellValue(I, "Totalprice")) Then
-                    K = GridView1.GetRowCellValue(I, "Paymentpercentage").ToString
-                    K = K * GridView1.GetRowCellValue(I, "Totalprice").ToString / 100
+                    amount = GridView1.GetRowCellValue(I, "Paymentpercentage").ToString
+                    amount = amount * GridView1.GetRowCellValue(I, "Totalprice").ToString / 100
                 End If
 
                 If GridView1.GetRowCellValue(I, "Paymentamount").ToString = Nothing Then
-                    GridView1.SetRowCellValue(I, "Paymentamount", K)
+                    GridView1.SetRowCellValue(I, "Paymentamount", amount)
                 End If
                 GridView1.SetRowCellValue(I, "Action", GridView1.GetRowCellValue(I, "PaymentStatus").ToString)
             Next
@@ -47,12 +47,12 @@ Public Class frmPaymentList
             Dim sSQL As String = "Select ImageData from PaymentStore WHERE FileId=" & iFileId
             Using sCon As SqlConnection = New SqlConnection(CnString)
                 sCon.Open()
-                Dim oReader As Byte()
-                oReader = New SqlCommand(sSQL, sCon).ExecuteScalar
+                Dim fileData As Byte()
+                fileData = New SqlCommand(sSQL, sCon).ExecuteScalar
                 Dim sPath As String = Path.Combine(Application.StartupPath, sFileName)
-                If Not oReader Is Nothing Then
+                If Not fileData Is Nothing Then
                     Using fs As FileStream = New FileStream(sPath, FileMode.Create, FileAccess.Write)
-                        fs.Write(oReader, 0, oReader.Length)
+                        fs.Write(fileData, 0, fileData.Length)
                         fs.Flush()
                         fs.Close()
                     End Using
@@ -64,7 +64,7 @@ Public Class frmPaymentList
             MsgBox(ex.Message)
         End Try
     End Sub
-    Private Sub uploadpdf(LPOPFX As String)
+    Private Sub uploadpdf(FileId As String)
         If Not attachment.Text = String.Empty Then
             Dim attachmentPath As String
             attachmentPath = String.Empty
@@ -87,7 +87,7 @@ Public Class frmPaymentList
             cmd.Parameters.Add(New SqlParameter("@ImageData", Binary))
             cmd.Parameters.Add(New SqlParameter("@FileType", extension))
             cmd.Parameters.Add(New SqlParameter("@AddedOn", Now))
-            cmd.Parameters.Add(New SqlParameter("@FileId", str_repl(LPOPFX)))
+            cmd.Parameters.Add(New SqlParameter("@FileId", str_repl(FileId)))
             cmd.ExecuteNonQuery()
             con.Close()
             attachment.Text = String.Empty

@@ -26,7 +26,7 @@ Public Class CompanyTests
     End Sub
 
     Private Shared Function Boxes(ByVal f As Companyadd) As TextBox()
-        Return {f.companyname, f.companyaddress, f.companyphone, f.email, f.faxNo, f.companyper, f.CompanyPreautoTextBox1}
+        Return {f.companyname, f.companyaddress, f.companyphone, f.email, f.faxNo, f.companypre, f.CompanyPreautoTextBox1}
     End Function
 
     <Fact>

@@ -99,7 +99,7 @@ Public Class LPOListTests
         Dim l = Open("Admin")
         Dim state = Function() UI.Run(Function() l.Timer1.Enabled & " " & l.Guna2Button3.Visible & " " & l.Panel1.Visible)
         Assert.Equal("True False False", state())
-        UI.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l.DataGridView1, {EventArgs.Empty}))
+        UI.Run(Sub() GetType(Control).GetMethod("OnClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(l.GridControl1, {EventArgs.Empty}))
         Assert.Equal("False True True", state())
         UI.Run(Sub() l.Guna2Button3.PerformClick())
         Assert.Equal("True False False", state())
