@@ -56,17 +56,15 @@ Public Class ChooseCompany
             ' Every role except Admin and Manager gets EditUser hidden; for those two the item is
             ' left as it was.
             If My.Settings.LOGGED_USER_TYPE = "Finance" Then
-                .EditUser.Visibility = 1
+                .EditUser.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
             ElseIf My.Settings.LOGGED_USER_TYPE = "Admin" Or
                 My.Settings.LOGGED_USER_TYPE = "Manager" Then
             Else
-                .EditUser.Visibility = 1
+                .EditUser.Visibility = DevExpress.XtraBars.BarItemVisibility.Never
             End If
         End With
     End Sub
     Private Sub Company1image_Click(sender As Object, e As EventArgs) Handles Company1image.Click
-        Dim Mdi As frmMDIParent
-        Mdi = frmMDIParent
         Dim con As New SqlConnection(dbUtilities.CnString)
         ' The ID is fixed at 1 rather than read from the row shown in Company1image.
         Dim Cmd As New SqlCommand("select * from CompanyProfile WHERE Company_ID = '1'")
@@ -103,8 +101,6 @@ Public Class ChooseCompany
 
     End Sub
     Private Sub Company2image_Click(sender As Object, e As EventArgs) Handles Company2image.Click
-        Dim Mdi As frmMDIParent
-        Mdi = frmMDIParent
         Dim con As New SqlConnection(dbUtilities.CnString)
         Dim Cmd As New SqlCommand("select * from CompanyProfile WHERE Company_ID = '2'")
         Cmd.Connection = con

@@ -8,7 +8,6 @@ Public Class Dashboared
     ''' </summary>
     Private Sub Dashboared_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         'show data for total lpos
-        Dim cout As String = 0
         ' Single quotes are doubled so the company id stays inside the quoted literal of every
         ' query below.
         Dim companyId As String = Replace(frmMDIParent.companyid.Text, "'", "''")
@@ -16,31 +15,30 @@ Public Class Dashboared
         dbUtilities.ExecuteSQLQuery(" Select invoice.InvoiceID, invoice.LPOPFX, invoice.Startdate, invoice.Enddate, invoice.Createdate, invoice.Totalprice, invoice.UserName, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, Customer.VendorName, invoice.VendorID, invoice.Attachment, invoice.Quotationref, invoice.Comments, invoice.DeclinedorCompletedName from invoice LEFT OUTER JOIN Customer ON invoice.VendorID = Customer.VendorID WHERE invoice.CompanyID = '" & companyId & "'")
         ' Each count must be read straight after its own query, because every later query reads
         ' back through the same dbUtilities.sqlDT.
-        cout = dbUtilities.sqlDT.Rows.Count
-        TotalLPOButton.Text = "Total LPO:- " & cout
+        TotalLPOButton.Text = "Total LPO:- " & dbUtilities.sqlDT.Rows.Count
 
         'Show data for Approved LPOS
         dbUtilities.ExecuteSQLQuery("select invoice.InvoiceID, invoice.LPOPFX, invoice.Startdate, invoice.Enddate, invoice.Createdate, invoice.Totalprice, invoice.UserName, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, Customer.VendorName, invoice.VendorID, invoice.Attachment, invoice.Quotationref, invoice.Comments, invoice.DeclinedorCompletedName from invoice LEFT OUTER JOIN Customer ON invoice.VendorID = Customer.VendorID WHERE (invoice.CompanyID ='" & companyId & "'And invoice.LPOStatus = 'Approved' )")
 
-        Approvedlpobutton.Text = "Approved LPO:- " & CType(dbUtilities.sqlDT.Rows.Count, String)
+        Approvedlpobutton.Text = "Approved LPO:- " & dbUtilities.sqlDT.Rows.Count
 
 
         'Show data for Pending LPOs
         dbUtilities.ExecuteSQLQuery("select invoice.InvoiceID, invoice.LPOPFX, invoice.Startdate, invoice.Enddate, invoice.Createdate, invoice.Totalprice, invoice.UserName, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, Customer.VendorName, invoice.VendorID, invoice.Attachment, invoice.Quotationref, invoice.Comments, invoice.DeclinedorCompletedName from invoice LEFT OUTER JOIN Customer ON invoice.VendorID = Customer.VendorID WHERE (invoice.CompanyID ='" & companyId & "'And invoice.LPOStatus = 'Pending' )")
 
         'show data for pending lpos
-        PendingLPO.Text = "Pending LPO:- " & CType(dbUtilities.sqlDT.Rows.Count, String)
+        PendingLPO.Text = "Pending LPO:- " & dbUtilities.sqlDT.Rows.Count
 
 
         'show data for completed Lpo
         dbUtilities.ExecuteSQLQuery("select invoice.InvoiceID, invoice.LPOPFX, invoice.Startdate, invoice.Enddate, invoice.Createdate, invoice.Totalprice, invoice.UserName, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, Customer.VendorName, invoice.VendorID, invoice.Attachment, invoice.Quotationref, invoice.Comments, invoice.DeclinedorCompletedName from invoice LEFT OUTER JOIN Customer ON invoice.VendorID = Customer.VendorID WHERE (invoice.CompanyID ='" & companyId & "'And invoice.LPOStatus = 'Completed' )")
 
-        Completedlpo.Text = "Completed LPO:- " & CType(dbUtilities.sqlDT.Rows.Count, String)
+        Completedlpo.Text = "Completed LPO:- " & dbUtilities.sqlDT.Rows.Count
 
         'show data for declined LPOs   
         dbUtilities.ExecuteSQLQuery("select invoice.InvoiceID, invoice.LPOPFX, invoice.Startdate, invoice.Enddate, invoice.Createdate, invoice.Totalprice, invoice.UserName, invoice.LPOStatus, invoice.Paymenttype, invoice.ApprovedName, invoice.ProjectsName, Customer.VendorName, invoice.VendorID, invoice.Attachment, invoice.Quotationref, invoice.Comments, invoice.DeclinedorCompletedName from invoice LEFT OUTER JOIN Customer ON invoice.VendorID = Customer.VendorID WHERE (invoice.CompanyID ='" & companyId & "'And invoice.LPOStatus = 'Declined' )")
 
-        DeclinedLPO.Text = "Declined LPO:- " & CType(dbUtilities.sqlDT.Rows.Count, String)
+        DeclinedLPO.Text = "Declined LPO:- " & dbUtilities.sqlDT.Rows.Count
 
 
         ' These inner joins drop orders with no matching customer or no PaymentStore row, and

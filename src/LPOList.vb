@@ -2,7 +2,6 @@ Imports System.Data.SqlClient
 Imports DevExpress.Utils
 Imports DevExpress.XtraEditors.Controls
 Imports DevExpress.XtraEditors.Repository
-Imports LPO_system.Common
 
 Public Class LPOList
     Private Declare Function ShellEx Lib "shell32.dll" Alias "ShellExecuteA" _
@@ -83,7 +82,6 @@ Public Class LPOList
             Dim sCnString As String
             Dim bytFile() As Byte
             Dim sFile As String
-            Dim iFileSize As Integer
 
             sSQL = "Select ImageData from FileStore WHERE FileId=" & iFileId
 
@@ -153,9 +151,7 @@ Public Class LPOList
         With frmPDFview
             .txtinvoicepfr.Text = GridView1.GetFocusedRowCellValue("LPOPFX").ToString
             dbUtilities.ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
-            Dim txtuser As New TextBox
-            txtuser.Text = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
-            .txtusername.Text = txtuser.Text
+            .txtusername.Text = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
             .Show()
         End With
     End Sub
@@ -175,10 +171,9 @@ Public Class LPOList
                 dbUtilities.ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                 If dbUtilities.sqlDT.Rows.Count > 0 Then
 
-                    Dim txtuser As New TextBox
-                    txtuser.Text = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
+                    Dim txtuser As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
 
-                    dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  DeclinedorCompletedName='" + dbUtilities.str_repl(txtuser.Text) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='5' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                    dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  DeclinedorCompletedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='5' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     Dim Message As String = InputBox("What is the Reason for '" + GridView1.GetFocusedRowCellValue("LPOStatus").ToString + "'?", "Message Entry Form", "Enter your messge here")
 
@@ -202,14 +197,13 @@ Public Class LPOList
                 dbUtilities.ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                 If dbUtilities.sqlDT.Rows.Count > 0 Then
 
-                    Dim txtuser As New TextBox
-                    txtuser.Text = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
+                    Dim txtuser As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
                     If GridView1.GetFocusedRowCellValue("LPOStatus") = "Approved" Then
 
-                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser.Text) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='3' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='3' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     Else
-                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser.Text) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='2' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='2' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     End If
                     Alert("Record '" & GridView1.GetFocusedRowCellValue("LPOStatus") & "' successfully", frmAlert.alertTypeEnum.Success)

@@ -60,12 +60,7 @@ Alias "ShellExecuteA" (ByVal hWnd As Integer,
                         fs.Flush()
                         fs.Close()
                     End Using
-                    Dim hWnd As Integer = Handle
-                    Dim lpOperation As String = "Open"
-                    Dim lpParameters As String = String.Empty
-                    Dim lpDirectory As String = String.Empty
-                    Dim nShowCmd As Integer = 10
-                    Dim retCode As Integer = ShellEx(hWnd, lpOperation, sFullPath, lpParameters, lpDirectory, nShowCmd)
+                    ShellEx(Handle, "Open", sFullPath, String.Empty, String.Empty, 10)
                 End If
                 connection.Close()
             End Using

@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 Imports System.IO
 Public Class frmPaymentList
-    Private attachment As New TextBox
+    Private attachment As String = String.Empty
     Private Declare Function ShellEx Lib "shell32.dll" Alias "ShellExecuteA" (ByVal hWnd As Integer, ByVal lpOperation As String, ByVal lpFile As String, ByVal lpParameters As String, ByVal lpDirectory As String, ByVal nShowCmd As Integer) As Integer
     Sub Alert(ByVal msg As String, ByVal type As frmAlert.alertTypeEnum)
         Dim frm As New frmAlert
@@ -56,7 +56,7 @@ Public Class frmPaymentList
                         fs.Flush()
                         fs.Close()
                     End Using
-                    Dim nret As Integer = ShellEx(Me.Handle, "Open", sPath, String.Empty, String.Empty, 10)
+                    ShellEx(Me.Handle, "Open", sPath, String.Empty, String.Empty, 10)
                 End If
                 sCon.Close()
             End Using
@@ -65,10 +65,8 @@ Public Class frmPaymentList
         End Try
     End Sub
     Private Sub uploadpdf(FileId As String)
-        If Not attachment.Text = String.Empty Then
-            Dim attachmentPath As String
-            attachmentPath = String.Empty
-            Dim filePath As String = LTrim(RTrim(attachment.Text))
+        If Not attachment = String.Empty Then
+            Dim filePath As String = LTrim(RTrim(attachment))
             Dim extension As String = Path.GetExtension(filePath)
             Dim Binary As Byte()
             Dim FileName As String
@@ -90,7 +88,7 @@ Public Class frmPaymentList
             cmd.Parameters.Add(New SqlParameter("@FileId", str_repl(FileId)))
             cmd.ExecuteNonQuery()
             con.Close()
-            attachment.Text = String.Empty
+            attachment = String.Empty
         End If
     End Sub
     Private Sub Timer1_Tick(sender As Object, e As EventArgs) Handles Timer1.Tick
@@ -118,13 +116,12 @@ Public Class frmPaymentList
                         Dim sql As String
                         ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                         If sqlDT.Rows.Count > 0 Then
-                            Dim username As New TextBox
-                            username.Text = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
+                            Dim username As String = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
                             sql = "UPDATE  PaymentStore SET  ApprovedUsername=@ApprovedUsername, PaymentStatus= 'Approved', Paymentamount=@Paymentamount, notification ='3'  WHERE FileId=@FileId "
                             Using con As New SqlConnection(CnString)
                                 con.Open()
                                 Dim cmd As New SqlCommand(sql, con)
-                                cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username.Text))
+                                cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username))
                                 cmd.Parameters.Add(New SqlParameter("@Paymentamount", GridView1.GetFocusedRowCellValue("Paymentamount").ToString))
                                 cmd.Parameters.Add(New SqlParameter("@FileId", GridView1.GetFocusedRowCellValue("FileId").ToString))
                                 cmd.ExecuteNonQuery()
@@ -151,13 +148,12 @@ Public Class frmPaymentList
                         Dim sql As String
                         ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                         If sqlDT.Rows.Count > 0 Then
-                            Dim username As New TextBox
-                            username.Text = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
+                            Dim username As String = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
                             sql = "UPDATE  PaymentStore SET  ApprovedUsername=@ApprovedUsername, PaymentStatus= 'Declined', Paymentcomment=@Paymentcomment, Paymentamount=@Paymentamount, notification ='5'  WHERE FileId=@FileId "
                             Using con As New SqlConnection(CnString)
                                 con.Open()
                                 Dim cmd As New SqlCommand(sql, con)
-                                cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username.Text))
+                                cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username))
                                 cmd.Parameters.Add(New SqlParameter("@Paymentcomment", MyAnswer.ToString))
                                 cmd.Parameters.Add(New SqlParameter("@Paymentamount", GridView1.GetFocusedRowCellValue("Paymentamount").ToString))
                                 cmd.Parameters.Add(New SqlParameter("@FileId", GridView1.GetFocusedRowCellValue("FileId").ToString))
@@ -175,13 +171,12 @@ Public Class frmPaymentList
                     Dim sql As String
                     ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                     If sqlDT.Rows.Count > 0 Then
-                        Dim username As New TextBox
-                        username.Text = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
+                        Dim username As String = sqlDT.Rows(0).Item("Firstname").ToString & "  " & sqlDT.Rows(0).Item("Lastname").ToString
                         sql = "UPDATE  PaymentStore SET  ApprovedUsername=@ApprovedUsername, PaymentStatus= 'completed', Paymentamount=@Paymentamount, notification ='5'  WHERE FileId=@FileId "
                         Using con As New SqlConnection(CnString)
                             con.Open()
                             Dim cmd As New SqlCommand(sql, con)
-                            cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username.Text))
+                            cmd.Parameters.Add(New SqlParameter("@ApprovedUsername", username))
                             cmd.Parameters.Add(New SqlParameter("@Paymentamount", GridView1.GetFocusedRowCellValue("Paymentamount").ToString))
                             cmd.Parameters.Add(New SqlParameter("@FileId", GridView1.GetFocusedRowCellValue("FileId").ToString))
                             cmd.ExecuteNonQuery()
@@ -247,10 +242,10 @@ Public Class frmPaymentList
             OpenFileDialog1.Title = "Browse PDF"
             OpenFileDialog1.Filter = "PDF document(*.pdf)|*.pdf"
             If OpenFileDialog1.ShowDialog = DialogResult.OK And Not OpenFileDialog1.FileName Is String.Empty Then
-                attachment.Text = OpenFileDialog1.FileName
+                attachment = OpenFileDialog1.FileName
 
                 uploadpdf(GridView1.GetFocusedRowCellValue("FileId").ToString)
-                attachment.Text = String.Empty
+                attachment = String.Empty
                 Alert("Record Updated successfully", frmAlert.alertTypeEnum.Success)
             End If
         End If
