@@ -269,7 +269,7 @@ Public Class LPOList
                         .projectnameComboBox1.Text = GridView1.GetFocusedRowCellValue("ProjectsName").ToString
                         .btnDepartment.Hide()
                         .Quotationref.Text = GridView1.GetFocusedRowCellValue("Quotationref").ToString
-                        dbUtilities.FillDataComboBobox11("SELECT   VendorID, VendorName  FROM   Customer WHERE CompanyID = '" + frmMDIParent.companyid.Text + "'  ORDER BY VendorName", "VendorID", "VendorName", .CustomerNameComboBox11)
+                        dbUtilities.FillDataComboBox("SELECT   VendorID, VendorName  FROM   Customer WHERE CompanyID = '" + frmMDIParent.companyid.Text + "'  ORDER BY VendorName", "VendorID", "VendorName", .CustomerNameComboBox11)
                         .CustomerNameComboBox11.Text = GridView1.GetFocusedRowCellValue("VendorName").ToString
                         .CustomerNameComboBox11.Enabled = False
 

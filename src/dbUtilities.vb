@@ -38,7 +38,7 @@ Public Module dbUtilities
         grid.DataSource = FillTable(sql)
     End Sub
 
-    Public Sub FillDataComboBobox11(ByVal sql As String, ByVal valueMember As String, ByVal displayMember As String, ByVal combo As ComboBox)
+    Public Sub FillDataComboBox(ByVal sql As String, ByVal valueMember As String, ByVal displayMember As String, ByVal combo As ComboBox)
         combo.DataSource = FillTable(sql)
         combo.ValueMember = valueMember
         combo.DisplayMember = displayMember
