@@ -171,9 +171,9 @@ Public Class LPOList
                 dbUtilities.ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                 If dbUtilities.sqlDT.Rows.Count > 0 Then
 
-                    Dim txtuser As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
+                    Dim username As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
 
-                    dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  DeclinedorCompletedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='5' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                    dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  DeclinedorCompletedName='" + dbUtilities.str_repl(username) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='5' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     Dim Message As String = InputBox("What is the Reason for '" + GridView1.GetFocusedRowCellValue("LPOStatus").ToString + "'?", "Message Entry Form", "Enter your messge here")
 
@@ -197,13 +197,13 @@ Public Class LPOList
                 dbUtilities.ExecuteSQLQuery(" SELECT * FROM ApplicationUser WHERE  USER_ID ='" & My.Settings.LOGGED_USER_ID & "' ")
                 If dbUtilities.sqlDT.Rows.Count > 0 Then
 
-                    Dim txtuser As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
+                    Dim username As String = dbUtilities.sqlDT.Rows(0).Item("Firstname").ToString + "  " + dbUtilities.sqlDT.Rows(0).Item("Lastname").ToString
                     If GridView1.GetFocusedRowCellValue("LPOStatus") = "Approved" Then
 
-                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='3' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(username) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='3' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     Else
-                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(txtuser) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='2' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
+                        dbUtilities.ExecuteSQLQuery("UPDATE  Invoice SET  ApprovedName='" + dbUtilities.str_repl(username) + "', LPOStatus= '" & GridView1.GetFocusedRowCellValue("LPOStatus").ToString & "', notification ='2' WHERE InvoiceID=" & GridView1.GetFocusedRowCellValue("InvoiceID").ToString & " ")
 
                     End If
                     Alert("Record '" & GridView1.GetFocusedRowCellValue("LPOStatus") & "' successfully", frmAlert.alertTypeEnum.Success)
